@@ -1,4 +1,4 @@
-Public Class Form1
+Partial Public Class Form1
     Private nomeArquivoDestino As String = "c:\dados\ArquivoTextoDestino.txt"
     Private nomeArquivoDestinoPadrao As String = "c:\dados\ArquivoTextoDestino.txt"
     Private nomearquivoOrigem As String = "c:\dados\ArquivoTexto.txt"
