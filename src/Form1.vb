@@ -70,6 +70,7 @@ Partial Public Class Form1
             ' The path is read from the text box on each run, so a typed path is used even without
             ' the dialog.
             nomearquivoOrigem = txtArquivoOrigem.Text
+            nomeArquivoDestino = txtArquivoDestino.Text
 
             If System.IO.File.Exists(nomearquivoOrigem) Then
 
@@ -124,6 +125,7 @@ Partial Public Class Form1
             ' Opened in append mode for every line. A write error shows its own message and the
             ' loop carries on.
             Using escreve As New System.IO.StreamWriter(nomeArquivoDestino, True)
+                escreve.NewLine = vbCrLf
 
                 escreve.WriteLine(linha)
 
@@ -150,6 +152,7 @@ Partial Public Class Form1
 
         Try
 
+            nomeArquivoDestino = txtArquivoDestino.Text
             ' caso exista o arquivo de distribuição'
             If (System.IO.File.Exists(nomeArquivoDestino)) Then
 
@@ -185,6 +188,7 @@ Partial Public Class Form1
 
         Try
 
+            nomeArquivoDestino = txtArquivoDestino.Text
             'caso exista o arquivo de distribuição '
             If System.IO.File.Exists(nomeArquivoDestino) Then
 
