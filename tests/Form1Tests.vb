@@ -50,6 +50,7 @@ Public Class Form1Tests
         Return lista.Items.Cast(Of String)().ToArray()
     End Function
 
+    Private Const Fonte As String = "12345ABC123,10" & vbCrLf & "999XYZ789,5" & vbCrLf
     Private Const Formatada1 As String = "12345                ABC123         10"
     Private Const Formatada2 As String = "999                  XYZ789         5"
 
@@ -82,7 +83,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub GerarListsFormatsAndAppendsToTheTypedDestination()
-        File.WriteAllText(origem, "12345ABC123,10" & vbCrLf & "999XYZ789,5" & vbCrLf)
+        File.WriteAllText(origem, Fonte)
         tela.btnExibeTexto.PerformClick()
         Assert.Equal({"12345ABC123,10", "999XYZ789,5"}, Itens(tela.lstDados))
         Assert.Equal({Formatada1, Formatada2}, Itens(tela.lstFormatado))
@@ -116,7 +117,7 @@ Public Class Form1Tests
         tela.btnExibeUltimoArquivoGerado.PerformClick()
         Assert.Equal({"arquivo não existe"}, mensagens)
 
-        File.WriteAllText(origem, "12345ABC123,10" & vbCrLf & "999XYZ789,5" & vbCrLf)
+        File.WriteAllText(origem, Fonte)
         tela.btnExibeTexto.PerformClick()
         tela.btnExibeUltimoArquivoGerado.PerformClick()
         Assert.Empty(Itens(tela.lstDados))
