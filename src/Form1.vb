@@ -8,7 +8,6 @@ Partial Public Class Form1
     Private arquivoTemp As New System.Text.StringBuilder()
 
     Private Function formataLinha(ByVal linha As String) As String
-        Dim linhaResult As String = ""
         Dim linhadados() As String
         Dim dadosconta As String
         Dim dadosidnd As String
@@ -38,9 +37,7 @@ Partial Public Class Form1
             dadosquantidade = linhadados(1)
 
             'monta a string com o resultado formatado'
-            linhaResult = dadosconta & dadosidnd & dadosquantidade
-
-            formataLinha = linhaResult
+            formataLinha = dadosconta & dadosidnd & dadosquantidade
 
         Catch ex As Exception
 
